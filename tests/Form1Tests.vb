@@ -42,13 +42,8 @@ Public Class Form1Tests
         timer.Dispose()
     End Sub
 
-    Private Shared Function Child(parent As Control, found As Func(Of Control, Boolean)) As Control
-        For Each control As Control In parent.Controls
-            If found(control) Then Return control
-            Dim inner As Control = Child(control, found)
-            If inner IsNot Nothing Then Return inner
-        Next
-        Return Nothing
+    Private Shared Function Child(dialog As Form, found As Func(Of Control, Boolean)) As Control
+        Return dialog.Controls.Cast(Of Control).First(found)
     End Function
 
     Private Shared Sub Press(dialog As Form, text As String)
