@@ -31,13 +31,21 @@ Public Class Form1
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim selectedItems As CheckedListBox.CheckedItemCollection = CheckedListBox1.CheckedItems
         Dim item As Object
+        If Not My.Computer.FileSystem.FileExists(TextBox2.Text) Then
+            MsgBox("The replacing file was not found.", MsgBoxStyle.Exclamation, "Error")
+            Exit Sub
+        End If
         ' An exception on any item ends the loop, and files handled before it stay replaced.
         For Each item In selectedItems
             ' Only a file name is passed, so the backup stays beside the original, and C:\m\a.obj
-            ' becomes C:\m\a.obj.bak. The rename must come first, because CopyFile without
-            ' overwrite throws while the target still exists.
-            My.Computer.FileSystem.RenameFile(item.ToString, System.IO.Path.GetFileName(item.ToString) & ".bak")
-            My.Computer.FileSystem.CopyFile(TextBox2.Text, item.ToString)
+            ' becomes C:\m\a.obj.bak. A backup from an earlier replace is kept, as it holds the
+            ' first original, and the replacing file itself is left as it is.
+            If item.ToString <> TextBox2.Text Then
+                If Not My.Computer.FileSystem.FileExists(item.ToString & ".bak") Then
+                    My.Computer.FileSystem.RenameFile(item.ToString, System.IO.Path.GetFileName(item.ToString) & ".bak")
+                End If
+                My.Computer.FileSystem.CopyFile(TextBox2.Text, item.ToString, True)
+            End If
         Next
         MsgBox("File replacing completed.", MsgBoxStyle.Information, "Finished")
     End Sub

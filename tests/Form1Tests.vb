@@ -102,17 +102,27 @@ Public Class Form1Tests
         List.SetItemChecked(0, True)
         form.Controls("TextBox2").Text = Made("new.obj", "new")
         Dim title As String = Nothing, message As Object = Nothing
-        ClickAndAnswer("Button2", Sub(dialog)
-                                      title = dialog.Text
-                                      message = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog)
-                                      Press(dialog, "OK")
-                                  End Sub)
+        Dim replace As Action = Sub() ClickAndAnswer("Button2", Sub(dialog)
+                                                                    title = dialog.Text
+                                                                    message = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog)
+                                                                    Press(dialog, "OK")
+                                                                End Sub)
+        replace()
         Assert.Equal("new", System.IO.File.ReadAllText(a))
         Assert.Equal("old a", System.IO.File.ReadAllText(a & ".bak"))
         Assert.Equal("old b", System.IO.File.ReadAllText(b))
         Assert.False(System.IO.File.Exists(b & ".bak"))
         Assert.Equal("Finished", title)
         Assert.Equal("File replacing completed.", message)
+        ' Again, the first backup stays; a missing replacing file, or the replacing file itself, is left as it is.
+        replace()
+        Assert.Equal("old a", System.IO.File.ReadAllText(a & ".bak"))
+        form.Controls("TextBox2").Text = Path.Combine(folder, "none.obj")
+        replace()
+        Assert.Equal("The replacing file was not found.", message)
+        form.Controls("TextBox2").Text = a
+        replace()
+        Assert.Equal("new", System.IO.File.ReadAllText(a))
     End Sub
 
     <Fact>
