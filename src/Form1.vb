@@ -29,14 +29,13 @@ Public Class Form1
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim selectedItems As CheckedListBox.CheckedItemCollection = CheckedListBox1.CheckedItems
         Dim item As Object
         If Not My.Computer.FileSystem.FileExists(TextBox2.Text) Then
             MsgBox("The replacing file was not found.", MsgBoxStyle.Exclamation, "Error")
             Exit Sub
         End If
         ' An exception on any item ends the loop, and files handled before it stay replaced.
-        For Each item In selectedItems
+        For Each item In CheckedListBox1.CheckedItems
             ' Only a file name is passed, so the backup stays beside the original, and C:\m\a.obj
             ' becomes C:\m\a.obj.bak. A backup from an earlier replace is kept, as it holds the
             ' first original, and the replacing file itself is left as it is.
